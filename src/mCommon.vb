@@ -63,4 +63,45 @@ Module mCommon
 
     End Sub
 
+    ''' <summary>
+    ''' Returns one task for each .job file of the Tasks folder (Windows XP and Server 2003).
+    ''' </summary>
+    Public Function ReturnTasksFileSystem() As List(Of ActiveTask)
+
+        Dim activeTasks As New List(Of ActiveTask)
+
+        For Each oFile As System.IO.FileInfo In g_oTasksDirectory.GetFiles(SEARCH_PATTERN_JOB)
+            activeTasks.Add(New ActiveTask(oFile))
+        Next
+
+        Return activeTasks
+
+    End Function
+
+    ''' <summary>
+    ''' Returns the tasks of the task folder from the Task Scheduler service (later Windows).
+    ''' </summary>
+    Public Function ReturnTasksService() As List(Of ActiveTask)
+
+        Dim activeTasks As New List(Of ActiveTask)
+        Dim oService As Object = CreateObject("Schedule.Service")
+        Dim oFolder As Object = Nothing
+
+        oService.Connect()
+        Try
+            oFolder = oService.GetFolder(TASK_FOLDER_NAME)
+        Catch oEx As System.IO.FileNotFoundException
+            ' The folder only exists once its first task has been created.
+            WriteDebugInfo(oEx.Message)
+            Return activeTasks
+        End Try
+
+        For Each oTask As Object In oFolder.GetTasks(0)
+            activeTasks.Add(New ActiveTask(oTask))
+        Next
+
+        Return activeTasks
+
+    End Function
+
 End Module
