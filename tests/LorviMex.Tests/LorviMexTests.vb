@@ -70,6 +70,18 @@ Public Class LorviMexTests
     End Sub
 
     ''' <summary>
+    ''' Closes the message box that ErrorHandler shows; the function tells whether one showed.
+    ''' </summary>
+    Private Function CloseMessageBoxes() As Func(Of Boolean)
+        Dim bShown As Boolean = False
+        WhenShown("MessageBoxForm", Sub(f)
+                                        bShown = True
+                                        f.Close()
+                                    End Sub)
+        Return Function() bShown
+    End Function
+
+    ''' <summary>
     ''' Clicks New, fills the dialog and clicks OK; a dialog that stays open is cancelled.
     ''' </summary>
     Private Function NewTask(ByVal oMain As fMain, ByVal sName As String) As DialogResult
@@ -142,13 +154,9 @@ Public Class LorviMexTests
     <Test>
     Public Sub New_WithAnEmptyName_ShowsTheErrorAndWritesNoTask()
         Dim oMain As fMain = ShowMain()
-        Dim bError As Boolean = False
-        WhenShown("MessageBoxForm", Sub(f)
-                                        bError = True
-                                        f.Close()
-                                    End Sub)
+        Dim fErrorShown As Func(Of Boolean) = CloseMessageBoxes()
         Assert.AreNotEqual(DialogResult.OK, NewTask(oMain, ""))
-        Assert.IsTrue(bError)
+        Assert.IsTrue(fErrorShown())
         Assert.IsFalse(Directory.Exists(Path.Combine(m_sRoot, "System32")))
         Assert.IsEmpty(Listed(oMain))
     End Sub
@@ -156,13 +164,9 @@ Public Class LorviMexTests
     <Test>
     Public Sub Edit_StartsTheSnapInWithoutAnError()
         Dim oMain As fMain = ShowMain()
-        Dim bError As Boolean = False
-        WhenShown("MessageBoxForm", Sub(f)
-                                        bError = True
-                                        f.Close()
-                                    End Sub)
+        Dim fErrorShown As Func(Of Boolean) = CloseMessageBoxes()
         oMain.cmdEdit.PerformClick()
-        Assert.IsFalse(bError)
+        Assert.IsFalse(fErrorShown())
     End Sub
 
     <Test>
