@@ -20,7 +20,9 @@ Module mCommon
             WriteDebugInfo(ex.ToString)
         End Try
 
-        ' notify the user
+        ' notify the user, unless the caller only logs the error
+        If Not bShowMessage Then Return
+
         MsgBox(oEx.Message, MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxSetForeground, My.Application.Info.Title)
 
         ' Holding Ctrl shows the full exception with its stack trace.
