@@ -64,8 +64,7 @@ Public Class ActiveTask
             m_sNextRunTime = String.Empty
             m_sNumberOfMissedRuns = String.Empty
             m_sPath = String.Empty
-            ' Zero maps to ActiveTaskState.Unknown.
-            m_iState = 0
+            m_iState = ActiveTaskState.Unknown
             m_sXML = String.Empty
         End If
 
